@@ -1,0 +1,66 @@
+Partial Class Device
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ckGPIFault3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIFault2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIFault1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIFault0 As System.Windows.Forms.CheckBox
+    Friend WithEvents gbxGPIO_PullDownEnable As System.Windows.Forms.GroupBox
+    Friend WithEvents gbxGPIO_PullUpEnable As System.Windows.Forms.GroupBox
+    Friend WithEvents ckGPIOPullUp5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullUp4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullUp3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullUp2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullUp1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullUp0 As System.Windows.Forms.CheckBox
+    Friend WithEvents gbxGPIO_Direction As System.Windows.Forms.GroupBox
+    Friend WithEvents ckGPIO_Dir5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO_Dir4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO_Dir3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO_Dir2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO_Dir1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO_Dir0 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullDn5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullDn4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullDn3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullDn2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullDn1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIOPullDn0 As System.Windows.Forms.CheckBox
+    Friend WithEvents gbxGPIO_Output As System.Windows.Forms.GroupBox
+    Friend WithEvents ckGPIO5_OutOn As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO4_OutOn As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO3_OutOn As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO2_OutOn As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO1_OutOn As System.Windows.Forms.CheckBox
+    Friend WithEvents ckGPIO0_OutOn As System.Windows.Forms.CheckBox
+    Friend WithEvents rbGPIFaultActiveLo As System.Windows.Forms.RadioButton
+    Friend WithEvents rbGPIFaultActiveHi As System.Windows.Forms.RadioButton
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents gbxSafetyTests As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSafetyTestSelection As System.Windows.Forms.ComboBox
+    Friend WithEvents btnSafetyTestRun As System.Windows.Forms.Button
+    Friend WithEvents btnBroadcastSleepTest As System.Windows.Forms.Button
+    Friend WithEvents ckAux1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux2 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux3 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux4 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux6 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux5 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux7 As System.Windows.Forms.CheckBox
+    Friend WithEvents ckAux8 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSelAllAux As System.Windows.Forms.Button
+    Friend WithEvents btnSelNoAux As System.Windows.Forms.Button
+    Friend WithEvents cbCommPowerDown As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCommPowerDown As System.Windows.Forms.Label
+    Friend WithEvents lblCommTimeoutPeriod As System.Windows.Forms.Label
+    Friend WithEvents chkCommands As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTips As System.Windows.Forms.ToolTip
+    Friend WithEvents txtCommand As System.Windows.Forms.TextBox
+    Friend WithEvents lbCommand As System.Windows.Forms.ListBox
+    Friend WithEvents lblSendCommand As System.Windows.Forms.Label
+    Friend WithEvents chkCalculateCRC As System.Windows.Forms.CheckBox
+    Friend WithEvents btnSend As System.Windows.Forms.Button
+    Friend WithEvents lvlog As System.Windows.Forms.ListView
+    Friend WithEvents ToolStripforScript As System.Windows.Forms.ToolStrip
+
+End Class
