@@ -1,7 +1,6 @@
 Partial Module Support
 
     'Named constants ----------------------------------
-    Private Const ADC_LSB As Double = 0.0000762939453125  'volts
 
     ''' <summary>
     ''' Each row is "address,name,access,length,flag". Rows are in ascending address order, and the

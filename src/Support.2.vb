@@ -1,10 +1,5 @@
 Partial Module Support
 
-    ''' <summary>
-    ''' This is the register address that maskIntTempFault reads and writes back.
-    ''' </summary>
-    Public Const FACTORY_ENTRIES_REVC = &H6A
-
     ''' <summary>Get GPIO Status from Device</summary>
     ''' <param name="brdAdd"></param>
     ''' <remarks></remarks>

@@ -7,11 +7,32 @@ Partial Module Support
 
 #Region "Module level constants and structures"
 
-    ''' <summary>
-    ''' Passed to ReadRegister as the register address in ShowComparatorUVFaults, so the value
-    ''' &amp;H5A is what matters, not the name.
-    ''' </summary>
-    Public Const CUSTOMER_ENTRIES_REVD As Integer = &H5AI '90
+    ' Register 110 bits, as GetFaultOutputControl builds them.
+    Public Enum FaultOutputControlBits
+        UVOut = &H8000
+        OVOut = &H4000
+        AuxUVOut = &H2000
+        AuxOVOut = &H1000
+        CMPUVOut = &H800
+        CMPOVOut = &H400
+        CommFaultOut = &H200
+        SysFaultOut = &H100
+        DeviceFaultOut = &H80
+        GPIFaultOut = &H40
+    End Enum
+
+    ' Register 107 bits, as GetChipFaultMasks builds them.
+    Public Enum ChipFaultBits
+        CustCksumErr = &H8000
+        FactoryChecksumErr = &H4000
+        HulkFault = &H2000
+    End Enum
+
+    ' Script line results; the codes are those TranslateError knows.
+    Public Enum CmdSplitErrors
+        NoErrors = 0
+        WrongDevAddNext = &H3EA
+    End Enum
 
 #End Region
 

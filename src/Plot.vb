@@ -1,0 +1,39 @@
+Imports NationalInstruments.UI
+
+' The plot state and routines the forms share (the arrays Support.vb says were copied from Plot.bas).
+Module Plot
+
+    Public NumberOfCells As Integer
+    ' Index = cell 1 to 16: True when the cell's trace is plotted.
+    Public CheckState(16) As Boolean
+    ' The X window of the graph, in sample periods.
+    Public PLOT_X_Points As Integer = 300
+    Public intMaxTraces As Integer
+
+    Public Function GetXaxis() As Integer
+        Return Device.combgraphXaxisselect.SelectedIndex
+    End Function
+
+    ' Selecting the time window recalculates the X window through its SelectedIndexChanged handler.
+    Public Sub SetXaxis(ByVal sel As Integer)
+        Device.combgraphXaxisselect.SelectedIndex = sel
+    End Sub
+
+    Public Sub ManageVisibleCells()
+        For n As Integer = 1 To 16
+            CellVisibility(n, n <= NumberOfCells)
+        Next
+    End Sub
+
+    ' Appends one point per cell, periods sample periods after the last one.
+    Public Sub Plotit(ByVal periods As Double)
+        If periods < 1 OrElse periods > PLOT_X_Points Then periods = 1
+        For n As Integer = 1 To 16
+            Dim trace As WaveformPlot = Device.BrdCellStatGraph.Plots(n - 1)
+            trace.Visible = n <= NumberOfCells AndAlso CheckState(n)
+            trace.PlotYAppend(If(Device.ckgraphsoc.Checked, PolledSOCResults(n), PolledVoltageResults(n)), periods)
+        Next
+        Device.BrdCellStatGraph.Invalidate()
+    End Sub
+
+End Module
