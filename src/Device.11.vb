@@ -461,7 +461,7 @@ Partial Public Class Device
         Call ScriptButtonClicked(sender)
     End Sub
 
-    Private Sub Device_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Device_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         chkCommands.Enabled = True
 
     End Sub

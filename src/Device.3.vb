@@ -150,7 +150,7 @@ Partial Public Class Device
         End If
     End Sub
 
-    Private Sub Device_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Device_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Me.Height = Me.Height - CMDWINDOWHT
         My.Application.MinimumSplashScreenDisplayTime = 1000
         OnStartup()
@@ -348,7 +348,7 @@ Partial Public Class Device
         Application.Exit()
     End Sub
 
-    Private Sub Device_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Device_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If stGUIinitDone = False Then
             Application.Exit()
             Exit Sub

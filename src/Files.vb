@@ -459,6 +459,7 @@ Module Files
 
         ' Every .bty file in the folder of the loaded file is offered in the combo box.
         FindBatFiles(thePathonly)
+        SetBatteryCombotoMatchFile(BatDataFilename)
 
         ' Setup the scaling once a new file is loaded.
         SetBatteryIndicatorMinMax(False)
@@ -489,7 +490,7 @@ Module Files
 
         Next
 
-        Device.cboBatteryFileNames.SelectedIndex = fileindex - 1
+        Device.cboBatteryFileNames.SelectedIndex = fileindex
 
     End Sub
 
