@@ -349,6 +349,8 @@ Partial Public Class Device
     End Sub
 
     Private Sub Device_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The Application.Exit that ends OnExit raises FormClosing once more; the exit work is done then.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         If stGUIinitDone = False Then
             Application.Exit()
             Exit Sub

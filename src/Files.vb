@@ -402,7 +402,7 @@ Module Files
     Public Function ManageLoadofBatDataFiles(ByVal fn As String) As Boolean
 
 
-        Dim BatDataFilename As String = Application.StartupPath + "\Modified_LFP.bty"
+        Dim BatDataFilename As String = Path.Combine(Application.StartupPath, "Modified_LFP.bty")
 
         Dim BatLastsavedpath As String = Application.StartupPath
 
@@ -548,7 +548,7 @@ Module Files
 
 
         For j = 0 To Device.grdbatterySOCData.RowCount - 1
-            Device.grdbatterySOCData.Rows.Remove(Device.grdbatterySOCData.CurrentRow)
+            Device.grdbatterySOCData.Rows.Remove(Device.grdbatterySOCData.Rows(0))
 
 
         Next

@@ -26,6 +26,8 @@ Public Class frmcomselect
         Application.DoEvents()
     End Sub
     Private Sub frmcomselect_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Application.Exit raises FormClosing on every open form; the exit it started goes on from there.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         Application.Exit()
         End
 

@@ -1,0 +1,105 @@
+Imports System.Collections.Concurrent
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Threading
+Imports bq76PL455AQ1_GUI.My
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+' Runs the program's code on one thread of its own (its default form instances live there), and
+' starts the program, as Device_Load does, on the board stand-in of stubs/BoardSim.
+Public Module Harness
+
+    Private ReadOnly work As New BlockingCollection(Of Action)
+    Private uiThread As Thread
+    Private board As Process
+    Private boardArgs As String
+    ' Message boxes shown so far, as "caption: text", and the answer the next ones get.
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+
+    ' The program's main form (its default instance on the program's thread).
+    Public ReadOnly Property MainForm As Device
+        Get
+            Return MyProject.Forms.Device
+        End Get
+    End Property
+
+    ' Runs action on the program's thread and waits for it; its exception is rethrown here.
+    Public Sub OnUi(ByVal action As Action)
+        If uiThread Is Nothing Then
+            uiThread = New Thread(Sub()
+                                      For Each a As Action In work.GetConsumingEnumerable()
+                                          a()
+                                      Next
+                                  End Sub)
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.IsBackground = True
+            uiThread.Start()
+            OnUi(AddressOf StartDialogCloser)
+        End If
+        Dim err As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            work.Add(Sub()
+                         Try
+                             action()
+                             Application.DoEvents()
+                         Catch ex As Exception
+                             err = ex
+                         End Try
+                         done.Set()
+                     End Sub)
+            done.Wait()
+        End Using
+        If err IsNot Nothing Then Throw New Exception(err.ToString())
+    End Sub
+
+    Public Function OnUi(Of T)(ByVal f As Func(Of T)) As T
+        Dim r As T
+        OnUi(Sub() r = f())
+        Return r
+    End Function
+
+    ' Answers every message box (any form that is not one of the program's) with Answer.
+    Private Sub StartDialogCloser()
+        Dim closer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If TypeOf f Is Device OrElse f.GetType().Assembly Is GetType(Device).Assembly Then Continue For
+                                        Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                        Messages.Add(f.Text & ": " & If(text Is Nothing, "", text.GetValue(f)))
+                                        f.DialogResult = Answer
+                                    Next
+                                End Sub
+        closer.Start()
+    End Sub
+
+    ' Starts the stand-in with args and the program on its port; a running pair with the same
+    ' args is kept.
+    Public Sub StartProgram(Optional ByVal args As String = "--boards 2 --no-drift")
+        If board IsNot Nothing AndAlso boardArgs = args AndAlso Not board.HasExited Then Return
+        If board IsNot Nothing Then
+            board.Kill()
+            board.WaitForExit()
+        End If
+        Dim exe = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "stubs", "BoardSim", "bin", "Debug", "net48", "BoardSim.exe")
+        board = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        boardArgs = args
+        Dim port = board.StandardOutput.ReadLine()
+        OnUi(Sub()
+                 COMM_PORT_ACCEPTED = True
+                 If MainForm.Visible Then
+                     MainForm.SerialPort1.Close()
+                     MainForm.SerialPort1.PortName = port
+                     MainForm.SerialPort1.Open()
+                     DoAutoAddressing(False)
+                 Else
+                     MyProject.Application.SplashScreen = New SplashScreen1()
+                     MainForm.SerialPort1.PortName = port
+                     MainForm.Show()
+                     MyProject.Forms.frmcomselect.Hide()
+                 End If
+             End Sub)
+    End Sub
+
+End Module
