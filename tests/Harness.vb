@@ -14,6 +14,7 @@ Public Module Harness
     Private uiThread As Thread
     Private board As Process
     Private boardArgs As String
+    Public PortPath As String
     ' Message boxes shown so far, as "caption: text", and the answer the next ones get.
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
@@ -74,28 +75,32 @@ Public Module Harness
         closer.Start()
     End Sub
 
-    ' Starts the stand-in with args and the program on its port; a running pair with the same
-    ' args is kept.
+    ' Starts the stand-in with args (unless it runs with them) and the program on its port, as
+    ' Device_Load does; a program already running on that port is kept.
     Public Sub StartProgram(Optional ByVal args As String = "--boards 2 --no-drift")
-        If board IsNot Nothing AndAlso boardArgs = args AndAlso Not board.HasExited Then Return
-        If board IsNot Nothing Then
-            board.Kill()
-            board.WaitForExit()
+        If board Is Nothing OrElse boardArgs <> args OrElse board.HasExited Then
+            If board IsNot Nothing AndAlso Not board.HasExited Then
+                board.Kill()
+                board.WaitForExit()
+            End If
+            Dim exe = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "stubs", "BoardSim", "bin", "Debug", "net48", "BoardSim.exe")
+            board = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            boardArgs = args
+            PortPath = board.StandardOutput.ReadLine()
         End If
-        Dim exe = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "stubs", "BoardSim", "bin", "Debug", "net48", "BoardSim.exe")
-        board = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        boardArgs = args
-        Dim port = board.StandardOutput.ReadLine()
         OnUi(Sub()
+                 If MainForm.Visible AndAlso MainForm.SerialPort1.PortName = PortPath Then Return
                  COMM_PORT_ACCEPTED = True
                  If MainForm.Visible Then
                      MainForm.SerialPort1.Close()
-                     MainForm.SerialPort1.PortName = port
+                     MainForm.SerialPort1.PortName = PortPath
                      MainForm.SerialPort1.Open()
                      DoAutoAddressing(False)
                  Else
                      MyProject.Application.SplashScreen = New SplashScreen1()
-                     MainForm.SerialPort1.PortName = port
+                     ' The test host's folder is not the program's: the battery file is the remembered one.
+                     MySettings.Default.User_Last_BAT_File_Location = Path.Combine(AppContext.BaseDirectory, "Modified_LFP.bty")
+                     MainForm.SerialPort1.PortName = PortPath
                      MainForm.Show()
                      MyProject.Forms.frmcomselect.Hide()
                  End If
