@@ -1,6 +1,6 @@
 #!/bin/bash
 # Builds the program, its tests and the stand-ins of stubs/, then
-#   ./run.sh test                      runs the tests (under xvfb-run)
+#   ./run.sh test [dotnet test options] runs the tests (under xvfb-run)
 #   ./run.sh start [boards] [options]  starts the board stand-in (boards 1..16, default 3; its
 #                                      options: --rev R, --cells B=v1,v2,..., --no-drift) and
 #                                      the program on it, on $DISPLAY or else under xvfb-run
@@ -16,7 +16,8 @@ export PATH=$here/stubs/Notepad/bin:$PATH
 preload=$here/stubs/native/libptyserial.so
 case "$1" in
 test)
-    LD_PRELOAD=$preload xvfb-run -a dotnet test tests --no-build --blame-hang-timeout 10m
+    shift
+    LD_PRELOAD=$preload xvfb-run -a dotnet test tests --no-build --blame-hang-timeout 10m "$@"
     ;;
 start)
     shift
