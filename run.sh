@@ -10,6 +10,10 @@ here=$PWD
 gcc -shared -fPIC -O2 -o stubs/native/libkernel32.so stubs/native/kernel32.c
 gcc -shared -fPIC -O2 -o stubs/native/libptyserial.so stubs/native/ptyserial.c -ldl
 dotnet build bq76PL455AQ1GUI.sln -nologo -v q
+# Mono's Process.Start("notepad.exe", file) runs a managed exe found on PATH by its bare name, which
+# fails: the PATH entry gets a script of that name that runs the Notepad stand-in
+printf '#!/bin/sh\nexec mono "%s" "$@"\n' "$here/stubs/Notepad/bin/Debug/net48/notepad.exe" > stubs/Notepad/bin/notepad.exe
+chmod +x stubs/Notepad/bin/notepad.exe
 export MONO_IOMAP=all
 export LD_LIBRARY_PATH=$here/stubs/native${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}
 export PATH=$here/stubs/Notepad/bin:$PATH

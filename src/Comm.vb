@@ -350,7 +350,7 @@ Module Comm
     'Chip Fault
     Public Const CHIP_FAULT_CUST_CKSUM_ERR_BIT = &H8000
     Public Const CHIP_FAULT_FACT_CKSUM_ERR_BIT = &H4000
-    Public Const CHIP_FAULT_HULK_ERR_BIT = &H1FA0
+    Public Const CHIP_FAULT_HULK_ERR_BIT = &H2000
     Public Const CHIP_FAULT_HREF_ERR_BIT = &H1000
     Public Const CHIP_FAULT_HREF_GND_ERR_BIT = &H800
     Public Const CHIP_FAULT_EDGE_ERR_L_BIT = &H400

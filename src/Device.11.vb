@@ -193,7 +193,8 @@ Partial Public Class Device
         Dim oneRow As ListViewItem
         Dim lvThisItem As ListViewItem
 
-        For Each lvThisItem In lvil
+        ' Over a copy, as the enumerator of Windows is: Mono's runs on the live list and skips rows.
+        For Each lvThisItem In New ArrayList(lvil)
             oneRow = lvThisItem
             oneRow.Remove()     'remove row by row is reliable
         Next lvThisItem

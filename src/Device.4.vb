@@ -377,7 +377,8 @@ Partial Public Class Device
         indFault_GPI.BackColor = Color.Black
 
         If stPollingON = True Then
-
+            stPol_FltSmryClr_GPI = True
+            stPol_FltSmryClr = True
         Else
             clearFault_GPI(brdAdd)
         End If

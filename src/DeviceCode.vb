@@ -235,7 +235,8 @@ Module DeviceCode
     ''' <summary>
     ''' Loads the balance timeout combo from bits 4 to 7 of register 19. Example: a read of 35 gives
     ''' 3, which selects index 3, "2 Minutes" in GetBalanceConfig order. A failed read selects index
-    ''' 0. The combo order must match the codes GetBalanceConfig returns.
+    ''' 0. The combo order must match the codes GetBalanceConfig returns. "Continue on Fault" follows
+    ''' bit 3.
     ''' </summary>
     Public Sub ReadandUpdateBalanceConfig()
         Dim tVal As Integer
@@ -244,6 +245,7 @@ Module DeviceCode
         Try
             tVal = CInt("&H" & (ReadRegister(19, 1, -1)))
             tempstr = CStr((tVal >> 4) And 15)
+            Device.cbBalanceContinue.Checked = (tVal And 8) = 8
 
         Catch ex As Exception
             tempstr = CStr(0)
@@ -2534,8 +2536,7 @@ Module DeviceCode
 
 
                 Case Else
-                    ret = 1004
-                    Exit Function
+                    Return 1004
             End Select
 
         Else

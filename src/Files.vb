@@ -309,7 +309,7 @@ Module Files
         End If
 
         ' write aux voltage header
-        tsvheader = tsvheader + vbTab + "AUX_0" + vbTab + "AUX_1" + vbTab + "AUX_2" + vbTab + "AUX_3" + vbTab + "AUX_4" + vbTab + "AUX_5" + vbTab + "AUX_6" + vbTab + "AUX_7" + vbTab + "Int Dig Temp" + "Int Anlg Temp" + vbTab
+        tsvheader = tsvheader + vbTab + "AUX_0" + vbTab + "AUX_1" + vbTab + "AUX_2" + vbTab + "AUX_3" + vbTab + "AUX_4" + vbTab + "AUX_5" + vbTab + "AUX_6" + vbTab + "AUX_7" + vbTab + "Int Dig Temp" + vbTab + "Int Anlg Temp"
         tsvheader = tsvheader & vbTab & "FSummary" & vbTab & "CUVF" & vbTab & "COVF" & vbTab & "AuxUOThresF" + vbTab + "CmpUVF" + vbTab + "CmpOVF" + vbTab + "CommF" + vbTab + "SystemF" + vbTab + "DeviceF" + vbTab + "GPIF" + vbCrLf
         ' The file is opened for appending, so any content already in it stays ahead of this
         ' header, even after the overwrite prompt.
@@ -693,6 +693,7 @@ Module Files
 
 
             Loop
+            objReader.Close()
 
         Else
 

@@ -13,39 +13,39 @@ Partial Module Support
         ' Byte and throws.
         msg = "&H" & msg
         reg = CByte(msg)
-        ' The direction boxes are inverted relative to the other groups: a nonzero register clears
-        ' them.
-        If reg <> 0 Then
+        ' The direction boxes are inverted relative to the other groups: bit n set (an output)
+        ' clears the box of GPIOn.
+        If reg And &H1 Then
             Device.ckGPIO_Dir0.Checked = False
         Else
             Device.ckGPIO_Dir0.Checked = True
         End If
 
-        If reg <> 0 Then
+        If reg And &H2 Then
             Device.ckGPIO_Dir1.Checked = False
         Else
             Device.ckGPIO_Dir1.Checked = True
         End If
 
-        If reg <> 0 Then
+        If reg And &H4 Then
             Device.ckGPIO_Dir2.Checked = False
         Else
             Device.ckGPIO_Dir2.Checked = True
         End If
 
-        If reg <> 0 Then
+        If reg And &H8 Then
             Device.ckGPIO_Dir3.Checked = False
         Else
             Device.ckGPIO_Dir3.Checked = True
         End If
 
-        If reg <> 0 Then
+        If reg And &H10 Then
             Device.ckGPIO_Dir4.Checked = False
         Else
             Device.ckGPIO_Dir4.Checked = True
         End If
 
-        If reg <> 0 Then
+        If reg And &H20 Then
             Device.ckGPIO_Dir5.Checked = False
         Else
             Device.ckGPIO_Dir5.Checked = True
@@ -55,37 +55,37 @@ Partial Module Support
         msg = ReadRegister(&H79, 1, brdAdd)
         msg = "&H" & msg
         reg = CByte(msg)
-        If reg <> 0 Then
+        If reg And &H1 Then
             Device.ckGPIO0_OutOn.Checked = True
         Else
             Device.ckGPIO0_OutOn.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H2 Then
             Device.ckGPIO1_OutOn.Checked = True
         Else
             Device.ckGPIO1_OutOn.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H4 Then
             Device.ckGPIO2_OutOn.Checked = True
         Else
             Device.ckGPIO2_OutOn.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H8 Then
             Device.ckGPIO3_OutOn.Checked = True
         Else
             Device.ckGPIO3_OutOn.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H10 Then
             Device.ckGPIO4_OutOn.Checked = True
         Else
             Device.ckGPIO4_OutOn.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H20 Then
             Device.ckGPIO5_OutOn.Checked = True
         Else
             Device.ckGPIO5_OutOn.Checked = False
@@ -95,37 +95,37 @@ Partial Module Support
         msg = ReadRegister(&H7A, 1, brdAdd)
         msg = "&H" & msg
         reg = CByte(msg)
-        If reg <> 0 Then
+        If reg And &H1 Then
             Device.ckGPIOPullUp0.Checked = True
         Else
             Device.ckGPIOPullUp0.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H2 Then
             Device.ckGPIOPullUp1.Checked = True
         Else
             Device.ckGPIOPullUp1.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H4 Then
             Device.ckGPIOPullUp2.Checked = True
         Else
             Device.ckGPIOPullUp2.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H8 Then
             Device.ckGPIOPullUp3.Checked = True
         Else
             Device.ckGPIOPullUp3.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H10 Then
             Device.ckGPIOPullUp4.Checked = True
         Else
             Device.ckGPIOPullUp4.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H20 Then
             Device.ckGPIOPullUp5.Checked = True
         Else
             Device.ckGPIOPullUp5.Checked = False
@@ -135,37 +135,37 @@ Partial Module Support
         msg = ReadRegister(&H7B, 1, brdAdd)
         msg = "&H" & msg
         reg = CByte(msg)
-        If reg <> 0 Then
+        If reg And &H1 Then
             Device.ckGPIOPullDn0.Checked = True
         Else
             Device.ckGPIOPullDn0.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H2 Then
             Device.ckGPIOPullDn1.Checked = True
         Else
             Device.ckGPIOPullDn1.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H4 Then
             Device.ckGPIOPullDn2.Checked = True
         Else
             Device.ckGPIOPullDn2.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H8 Then
             Device.ckGPIOPullDn3.Checked = True
         Else
             Device.ckGPIOPullDn3.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H10 Then
             Device.ckGPIOPullDn4.Checked = True
         Else
             Device.ckGPIOPullDn4.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H20 Then
             Device.ckGPIOPullDn5.Checked = True
         Else
             Device.ckGPIOPullDn5.Checked = False
@@ -175,45 +175,45 @@ Partial Module Support
         msg = ReadRegister(&H7D, 1, brdAdd)
         msg = "&H" & msg
         reg = CByte(msg)
-        If reg <> 0 Then
+        If reg And &H1 Then
             Device.ckGPIFault0.Checked = True
         Else
             Device.ckGPIFault0.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H2 Then
             Device.ckGPIFault1.Checked = True
         Else
             Device.ckGPIFault1.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H4 Then
             Device.ckGPIFault2.Checked = True
         Else
             Device.ckGPIFault2.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H8 Then
             Device.ckGPIFault3.Checked = True
         Else
             Device.ckGPIFault3.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H10 Then
             Device.ckGPIFault4.Checked = True
         Else
             Device.ckGPIFault4.Checked = False
         End If
 
-        If reg <> 0 Then
+        If reg And &H20 Then
             Device.ckGPIFault5.Checked = True
         Else
             Device.ckGPIFault5.Checked = False
         End If
 
-        ' Exactly one of the two active-level buttons is checked, following the same register
-        ' value as the fault boxes.
-        If reg <> 0 Then
+        ' Exactly one of the two active-level buttons is checked, following bit 6 (&H40), the
+        ' level bit the active-high handler writes.
+        If reg And &H40 Then
             Device.rbGPIFaultActiveHi.Checked = True
             Device.rbGPIFaultActiveLo.Checked = False
         Else

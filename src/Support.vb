@@ -438,6 +438,9 @@ Partial Module Support
             GetGPIOStatus(brdAdd)
 
             maskIntTempFault(brdAdd)
+            SetChipFaultMasks(brdAdd)
+            SetSysFaultMasks(brdAdd)
+            SetCommFaultMasks(brdAdd)
 
             ' fault threshold (VOLT) and delay (ADDR 2C) 
             ShowCell_OVUV_Val(brdAdd)
@@ -475,7 +478,8 @@ Partial Module Support
             RegX = (RegX And &H60) >> 5
             Device.comboOVS_HPER.SelectedIndex = RegX
 
-            RegX = CByte(RegX)
+            ' The AUX delay is the low nibble of register 61, next to the cell delay above.
+            RegX = CInt("&H" & ReadRegister(61, 1, brdAdd))
 
             RegX = (RegX And &HF)
             Device.ComboBoxAUXSampleDelay.SelectedIndex = CInt(RegX)

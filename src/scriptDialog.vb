@@ -101,9 +101,9 @@ Public Class scriptDialog
         G_buttonName = ""
         G_scriptFileName = ""
 
-        ' Hides rather than closes, so the form instance is not disposed and keeps its entered
-        ' text.
-        Me.Hide()
+        ' Ends the dialog, which hides it as Hide does on Windows (under Mono, Hide leaves the main
+        ' window disabled); the form instance is not disposed and keeps its entered text.
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
 End Class

@@ -4,8 +4,6 @@ Imports System.IO
 Imports System.Threading
 Imports bq76PL455AQ1_GUI.My
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ' Runs the program's code on one thread of its own (its default form instances live there), and
 ' starts the program, as Device_Load does, on the board stand-in of stubs/BoardSim.
 Public Module Harness
@@ -15,6 +13,7 @@ Public Module Harness
     Private board As Process
     Private boardArgs As String
     Public PortPath As String
+    Public BoardSimExe As String = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "stubs", "BoardSim", "bin", "Debug", "net48", "BoardSim.exe")
     ' Message boxes shown so far, as "caption: text", and the answer the next ones get.
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
@@ -75,6 +74,10 @@ Public Module Harness
         closer.Start()
     End Sub
 
+    Public Sub StopBoards()
+        If board IsNot Nothing AndAlso Not board.HasExited Then board.Kill()
+    End Sub
+
     ' Starts the stand-in with args (unless it runs with them) and the program on its port, as
     ' Device_Load does; a program already running on that port is kept.
     Public Sub StartProgram(Optional ByVal args As String = "--boards 2 --no-drift")
@@ -83,8 +86,8 @@ Public Module Harness
                 board.Kill()
                 board.WaitForExit()
             End If
-            Dim exe = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "..", "stubs", "BoardSim", "bin", "Debug", "net48", "BoardSim.exe")
-            board = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            If board Is Nothing Then AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() StopBoards()
+            board = Process.Start(New ProcessStartInfo("mono", """" & BoardSimExe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             boardArgs = args
             PortPath = board.StandardOutput.ReadLine()
         End If

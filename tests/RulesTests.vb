@@ -1,3 +1,5 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The rules every job rests on: the frame CRC and the hex text of a reply.
 Public Class RulesTests
 

@@ -1,4 +1,7 @@
-' The start: Device_Load → OnStartup (port, auto-addressing, main window).
+Imports System.Diagnostics
+Imports System.IO
+
+' The start: Device_Load → OnStartup (port, auto-addressing, main window), and the exit.
 Public Class StartTests
 
     <Fact>
@@ -13,6 +16,22 @@ Public Class StartTests
                  Assert.True(MainForm.chkCommands.Enabled, "chkCommands")
              End Sub)
         Assert.Contains(Messages, Function(m) m.Contains("Total Board(s) in network = 2"))
+    End Sub
+
+    ' OnExit ends the process, so the exit runs in tests/ExitRunner, twice: Exit, then a new start.
+    <Fact>
+    Public Sub ExitSavesTheSettingsThatTheNextStartShows()
+        Dim runner = Path.Combine(AppContext.BaseDirectory, "..", "..", "..", "ExitRunner", "bin", "Debug", "net48", "ExitRunner.exe")
+        Dim run = Function(mode As String)
+                      Dim info As New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}""", runner, mode, BoardSimExe)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                      Dim p = Process.Start(info)
+                      Dim output = p.StandardOutput.ReadToEnd()
+                      p.WaitForExit()
+                      Assert.Equal(0, p.ExitCode)
+                      Return output.Trim()
+                  End Function
+        run("exit")
+        Assert.Equal("2 3.5 Modified_LFP.bty", run("show"))
     End Sub
 
 End Class

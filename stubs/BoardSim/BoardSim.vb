@@ -2,7 +2,7 @@
 ' shared/board-protocol.md (derived from src/) describes them. It opens a pseudo-terminal,
 ' registers the slave under HKLM\HARDWARE\DEVICEMAP\SERIALCOMM, prints the slave path on the
 ' first line and answers the program's frames until killed.
-' Usage: BoardSim.exe [--boards N] [--rev R] [--cells B=v1,v2,...] [--aux B=v0,...] [--no-drift] [--log]
+' Usage: BoardSim.exe [--boards N] [--rev R] [--cells B=v1,v2,...] [--aux B=v0,...] [--fault B=REG:HEX] [--no-drift] [--log]
 Imports System.Runtime.InteropServices
 
 Module BoardSim
@@ -34,6 +34,7 @@ Module BoardSim
         Public Addressed As Boolean = True
         Public Cells(15) As Double, Aux(7) As Double
         Public Counts(31) As Integer      ' last sampled value per channel bit of register 3
+        Public Stuck As New Dictionary(Of Integer, Byte) ' --fault bits, raised again at each sample
     End Class
 
     Dim B() As Board, Drift As Boolean = True, Log As Boolean
@@ -42,13 +43,14 @@ Module BoardSim
 
     Sub Main(args() As String)
         Dim n = 3, rev = 6, i = 0
-        Dim cellArgs As New List(Of String), auxArgs As New List(Of String)
+        Dim cellArgs As New List(Of String), auxArgs As New List(Of String), faultArgs As New List(Of String)
         While i < args.Length
             Select Case args(i)
                 Case "--boards" : i += 1 : n = Math.Max(1, Math.Min(16, CInt(args(i))))
                 Case "--rev" : i += 1 : rev = CInt(args(i))
                 Case "--cells" : i += 1 : cellArgs.Add(args(i))
                 Case "--aux" : i += 1 : auxArgs.Add(args(i))
+                Case "--fault" : i += 1 : faultArgs.Add(args(i))
                 Case "--no-drift" : Drift = False
                 Case "--log" : Log = True
                 Case Else : Console.Error.WriteLine("unknown option " & args(i)) : Environment.Exit(2)
@@ -74,6 +76,10 @@ Module BoardSim
             End With
         Next
         SetVolts(cellArgs, True) : SetVolts(auxArgs, False)
+        For Each f In faultArgs ' "B=REG:HEX", e.g. 0=61:2000: a fault whose cause stays (hex register, big-endian value)
+            Dim k = f.Split("="c, ":"c), a = Convert.ToInt32(k(1), 16)
+            For j = 0 To k(2).Length \ 2 - 1 : B(CInt(k(0))).Stuck(a + j) = Convert.ToByte(k(2).Substring(2 * j, 2), 16) : Next
+        Next
 
         Master = posix_openpt(&H102) ' O_RDWR | O_NOCTTY
         If Master < 0 OrElse grantpt(Master) <> 0 OrElse unlockpt(Master) <> 0 Then Throw New Exception("no pseudo-terminal")
@@ -248,6 +254,7 @@ Module BoardSim
         x.R(&H54) = x.R(&H54) Or (uvBits >> 8) : x.R(&H55) = x.R(&H55) Or (uvBits And &HFF)
         x.R(&H56) = x.R(&H56) Or (ovBits >> 8) : x.R(&H57) = x.R(&H57) Or (ovBits And &HFF)
         x.R(&H52) = x.R(&H52) Or If(uvBits <> 0, &H80, 0) Or If(ovBits <> 0, &H40, 0)
+        For Each kv In x.Stuck : x.R(kv.Key) = x.R(kv.Key) Or kv.Value : Next
     End Sub
 
     ' Customer checksum readout at 0xF4: a rotating sum over the customer registers 0x02..0xEF.
