@@ -74,10 +74,6 @@ Public Module Harness
         closer.Start()
     End Sub
 
-    Public Sub StopBoards()
-        If board IsNot Nothing AndAlso Not board.HasExited Then board.Kill()
-    End Sub
-
     ' Starts the stand-in with args (unless it runs with them) and the program on its port, as
     ' Device_Load does; a program already running on that port is kept.
     Public Sub StartProgram(Optional ByVal args As String = "--boards 2 --no-drift")
@@ -86,8 +82,7 @@ Public Module Harness
                 board.Kill()
                 board.WaitForExit()
             End If
-            If board Is Nothing Then AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() StopBoards()
-            board = Process.Start(New ProcessStartInfo("mono", """" & BoardSimExe & """ " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            board = Process.Start(New ProcessStartInfo("mono", """" & BoardSimExe & """ --parent " & Process.GetCurrentProcess().Id & " " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
             boardArgs = args
             PortPath = board.StandardOutput.ReadLine()
         End If

@@ -2,7 +2,7 @@
 ' shared/board-protocol.md (derived from src/) describes them. It opens a pseudo-terminal,
 ' registers the slave under HKLM\HARDWARE\DEVICEMAP\SERIALCOMM, prints the slave path on the
 ' first line and answers the program's frames until killed.
-' Usage: BoardSim.exe [--boards N] [--rev R] [--cells B=v1,v2,...] [--aux B=v0,...] [--fault B=REG:HEX] [--no-drift] [--log]
+' Usage: BoardSim.exe [--boards N] [--rev R] [--cells B=v1,v2,...] [--aux B=v0,...] [--fault B=REG:HEX] [--no-drift] [--log] [--parent PID]
 Imports System.Runtime.InteropServices
 
 Module BoardSim
@@ -42,7 +42,7 @@ Module BoardSim
     ReadOnly Clock As Stopwatch = Stopwatch.StartNew()
 
     Sub Main(args() As String)
-        Dim n = 3, rev = 6, i = 0
+        Dim n = 3, rev = 6, i = 0, parent = 0
         Dim cellArgs As New List(Of String), auxArgs As New List(Of String), faultArgs As New List(Of String)
         While i < args.Length
             Select Case args(i)
@@ -53,6 +53,7 @@ Module BoardSim
                 Case "--fault" : i += 1 : faultArgs.Add(args(i))
                 Case "--no-drift" : Drift = False
                 Case "--log" : Log = True
+                Case "--parent" : i += 1 : parent = CInt(args(i)) ' ends with that process (a test run)
                 Case Else : Console.Error.WriteLine("unknown option " & args(i)) : Environment.Exit(2)
             End Select
             i += 1
@@ -94,7 +95,11 @@ Module BoardSim
         Dim buf As New List(Of Byte), chunk(4095) As Byte
         Do
             Dim pfd As Long = Master Or (1L << 32) ' struct pollfd {fd, events = POLLIN, revents}
-            If poll(pfd, 1, 50) = 0 Then buf.Clear() : Continue Do ' idle gap: drop a partial frame
+            If poll(pfd, 1, 50) = 0 Then ' idle gap: drop a partial frame
+                buf.Clear()
+                If parent > 0 AndAlso Not IO.Directory.Exists("/proc/" & parent) Then Return
+                Continue Do
+            End If
             Dim got = c_read(Master, chunk, New IntPtr(chunk.Length)).ToInt32()
             If got <= 0 Then Threading.Thread.Sleep(5) : Continue Do
             buf.AddRange(chunk.Take(got))

@@ -408,9 +408,10 @@ Namespace NationalInstruments.UI.WindowsForms
         Public ReadOnly Plots As New ItemList(Of WaveformPlot)
         Public ReadOnly XAxes As New ItemList(Of XAxis)
         Public ReadOnly YAxes As New ItemList(Of YAxis)
-        Private Shared ReadOnly Palette As Color() = {Color.Red, Color.Blue, Color.Green, Color.DarkOrange,
-            Color.Purple, Color.Brown, Color.Magenta, Color.Teal, Color.Olive, Color.Navy, Color.Crimson,
-            Color.DarkCyan, Color.Indigo, Color.DeepPink, Color.ForestGreen, Color.SlateGray, Color.Black}
+        ' The colour generator's sequence, as the program's trace boxes ckcell1..16 show it.
+        Private Shared ReadOnly Palette As Color() = {Color.Lime, Color.Red, Color.Blue, Color.Cyan,
+            Color.Gold, Color.Fuchsia, Color.DodgerBlue, Color.DarkBlue, Color.Green, Color.Violet, Color.DarkGoldenrod,
+            Color.DarkCyan, Color.DarkMagenta, Color.DarkOrange, Color.DeepPink, Color.DarkViolet, Color.Gray}
 
         Public Sub New()
             XAxes.Added = Sub(a) AddHandler a.Changed, Sub() Invalidate()
