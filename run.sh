@@ -14,7 +14,7 @@ dotnet build bq76PL455AQ1GUI.sln -nologo -v q
 # fails: the PATH entry gets a script of that name that runs the Notepad stand-in
 printf '#!/bin/sh\nexec mono "%s" "$@"\n' "$here/stubs/Notepad/bin/Debug/net48/notepad.exe" > stubs/Notepad/bin/notepad.exe
 chmod +x stubs/Notepad/bin/notepad.exe
-export MONO_IOMAP=all
+export MONO_IOMAP=all FONTCONFIG_FILE=$here/stubs/fonts.conf
 export LD_LIBRARY_PATH=$here/stubs/native${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}
 export PATH=$here/stubs/Notepad/bin:$PATH
 preload=$here/stubs/native/libptyserial.so
