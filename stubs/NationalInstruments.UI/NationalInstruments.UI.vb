@@ -227,16 +227,12 @@ Namespace NationalInstruments.UI.WindowsForms
         End Sub
     End Class
 
-    ' A vertical slider over Range, moved with the mouse or the arrow keys.
-    Public Class Slide
+    ' A value kept within Range; every change, from code or from the user, raises AfterChangeValue.
+    Public MustInherit Class NumericControl
         Inherits ControlBase
         Public Event AfterChangeValue As AfterChangeNumericValueEventHandler
-        Private _value As Double
-        Private _range As New Range(0, 10)
-        Public AutoDivisionSpacing As Boolean = True
-        Public FillBackColor As Color = SystemColors.Control
-        Public ReadOnly MajorDivisions As New MajorDivisions
-        Private Const Pad As Integer = 8, TrackX As Integer = 24
+        Protected _value As Double
+        Protected _range As New Range(0, 10)
 
         Public Property Value As Double
             Get
@@ -246,7 +242,7 @@ Namespace NationalInstruments.UI.WindowsForms
                 v = Math.Max(_range.Minimum, Math.Min(_range.Maximum, v))
                 Dim old As Double = _value
                 _value = v
-                Invalidate()
+                ShowValue()
                 If old <> v Then RaiseEvent AfterChangeValue(Me, New AfterChangeNumericValueEventArgs(old, v))
             End Set
         End Property
@@ -257,9 +253,22 @@ Namespace NationalInstruments.UI.WindowsForms
             End Get
             Set(ByVal v As Range)
                 _range = v
-                Invalidate()
+                Value = _value
             End Set
         End Property
+
+        Protected Overridable Sub ShowValue()
+            Invalidate()
+        End Sub
+    End Class
+
+    ' A vertical slider over Range, moved with the mouse or the arrow keys.
+    Public Class Slide
+        Inherits NumericControl
+        Public AutoDivisionSpacing As Boolean = True
+        Public FillBackColor As Color = SystemColors.Control
+        Public ReadOnly MajorDivisions As New MajorDivisions
+        Private Const Pad As Integer = 8, TrackX As Integer = 24
 
         Private Function YOf(ByVal v As Double) As Integer
             Return CInt(Height - Pad - (Height - 2 * Pad) * Math.Max(0, Math.Min(1, Frac(_range, v))))
@@ -328,43 +337,18 @@ Namespace NationalInstruments.UI.WindowsForms
 
     ' A number box: typed (kept on Enter or leaving) or stepped by CoercionInterval with the arrow keys.
     Public Class NumericEdit
-        Inherits ControlBase
-        Public Event AfterChangeValue As AfterChangeNumericValueEventHandler
-        Private _value As Double
-        Private _range As New Range(0, 100)
+        Inherits NumericControl
         Private _format As NumericFormatMode = NumericFormatMode.CreateGenericMode("G")
         Private ReadOnly _box As New TextBox With {.Dock = DockStyle.Fill, .TextAlign = HorizontalAlignment.Right}
         Public CoercionInterval As Double = 1
 
         Public Sub New()
+            _range = New Range(0, 100)
             Controls.Add(_box)
             AddHandler _box.KeyDown, AddressOf BoxKeyDown
             AddHandler _box.Leave, Sub() Commit()
-            Show_()
+            ShowValue()
         End Sub
-
-        Public Property Value As Double
-            Get
-                Return _value
-            End Get
-            Set(ByVal v As Double)
-                v = Math.Max(_range.Minimum, Math.Min(_range.Maximum, v))
-                Dim old As Double = _value
-                _value = v
-                Show_()
-                If old <> v Then RaiseEvent AfterChangeValue(Me, New AfterChangeNumericValueEventArgs(old, v))
-            End Set
-        End Property
-
-        Public Property Range As Range
-            Get
-                Return _range
-            End Get
-            Set(ByVal v As Range)
-                _range = v
-                Value = _value
-            End Set
-        End Property
 
         Public Property FormatMode As NumericFormatMode
             Get
@@ -372,18 +356,18 @@ Namespace NationalInstruments.UI.WindowsForms
             End Get
             Set(ByVal v As NumericFormatMode)
                 _format = v
-                Show_()
+                ShowValue()
             End Set
         End Property
 
-        Private Sub Show_()
+        Protected Overrides Sub ShowValue()
             _box.Text = _value.ToString(_format.Format)
         End Sub
 
         Private Sub Commit()
             Dim v As Double
             If Double.TryParse(_box.Text, v) Then Value = v
-            Show_()
+            ShowValue()
         End Sub
 
         Private Sub BoxKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
