@@ -11,6 +11,8 @@ Partial Class Device
         'ToolStripforScript
         '
         ToolStripforScript.Items.AddRange(New System.Windows.Forms.ToolStripItem() {ClearCmdStripButton, SaveToolStripButton, LoadScriptFromFile, EditFileCmdToolStrip, ClearCommToolStrip, RunToolStripButton, HelpToolStripButton})
+        ' The form's font: the toolkit's menu font (11 pt under Mono) widens the strip under gBoxScriptBtns, hiding Help
+        ToolStripforScript.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
         ToolStripforScript.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         ToolStripforScript.Location = New System.Drawing.Point(494, 45)
         ToolStripforScript.Name = "ToolStripforScript"

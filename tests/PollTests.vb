@@ -45,6 +45,9 @@ Public Class PollTests
                          Near(Volts(0)(n - 1), MainForm.BrdCellStatGraph.Plots(n - 1).Points.Last().Y)
                      Next
                      Assert.Equal("2.5000", MainForm.txtaux0.Text)
+                     Assert.Equal({"4.2000", "2.6000", "3.4250"}, {MainForm.txtmax.Text, MainForm.txtmin.Text, MainForm.txtave.Text})
+                     Near(3.425, MainForm.BrdCellStatGraph.Plots(16).Points.Last().Y)
+                     Assert.False(MainForm.BrdCellStatGraph.Plots(16).Visible)
                  Finally
                      stopper.Stop()
                      MainForm.ckLogAllBrds.Checked = False

@@ -48,6 +48,13 @@ Public Class ScriptTests
         IO.File.Delete(file)
     End Sub
 
+    ' Help lies clear of the script-button group: Mono's larger menu font once pushed it under.
+    <Fact>
+    Public Sub HelpButtonLiesClearOfTheScriptButtons()
+        StartProgram()
+        OnUi(Sub() Assert.InRange(MainForm.ToolStripforScript.Left + MainForm.HelpToolStripButton.Bounds.Right, 0, MainForm.gBoxScriptBtns.Left))
+    End Sub
+
     <Theory>
     <InlineData("89 00" & vbTab & " 0a", "", "89000A")>
     <InlineData("", "Command is blank", "")>
