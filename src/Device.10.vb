@@ -76,9 +76,9 @@ Partial Public Class Device
                 Delay(1)
 
                 'Assign an address to all the devices that are connected, starting at 0
-                For commregcount = 0 To 5
-                    ' Only addresses 0 to 5 are written here, one broadcast each, while the check
-                    ' below polls addresses 0 to 15.
+                For commregcount = 0 To 15
+                    ' Addresses 0 to 15 are written here, one broadcast each, matching the
+                    ' addresses the check below polls.
                     tempbyte(0) = commregcount
                     SendBroadcastTXCommand(10, tempbyte, 1, 100)
                 Next
@@ -126,8 +126,8 @@ Partial Public Class Device
 
                 Else
                     ' A failure at address 1 means only address 0 answered.
-                    If commregcount = 1 Then
-                        If clearCommReg Then
+                    If commregcount <= 1 Then
+                        If commregcount = 1 AndAlso clearCommReg Then
                             tempbyte(0) = &H10
                             tempbyte(1) = &H80
 
