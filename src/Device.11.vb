@@ -356,6 +356,8 @@ Partial Public Class Device
             ' ShowHide(False) is called on both paths, so what ShowHide(True) changed is undone
             ' even when ExecuteAllCommands throws.
             ShowHide(False)
+            RunToolStripButton.Enabled = True
+            MessageBox.Show("Script run failed. Original error: " & ex.Message, "Execute error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
