@@ -6,8 +6,8 @@ Partial Public Class Device
     Inherits System.Windows.Forms.Form
 
     Private Sub cmdwriteconfig2_Click(sender As System.Object, e As System.EventArgs) Handles cmdwriteconfig2.Click
-        ' Any conversion or I/O exception lands in the empty Catch below. The remaining register
-        ' writes are then skipped, the read-back is not done, and no message is shown.
+        ' Any conversion or I/O exception lands in the Catch below. The remaining register
+        ' writes are then skipped, the read-back is not done, and the error message is shown.
         Try
             ' This button writes revision C settings such as SET_OV_THRESH_COMP Registers and Scan Rate. 
             CANCEL = False
@@ -143,7 +143,8 @@ Partial Public Class Device
             ' board chosen in ComboNumBrdAdd.
             ReadCustomer(ComboNumBrdAdd.SelectedItem, -1)
 
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
