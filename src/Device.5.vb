@@ -419,80 +419,80 @@ Partial Public Class Device
 
         Application.DoEvents()
         If Not CheckCommLink() Then Exit Sub
-        '  check for any blank text fields which would cause errors
-        If txtaux0_OV_threshold.Text = "" Then
+        '  check for any blank or non-numeric text fields which would cause errors
+        If Not IsNumeric(txtaux0_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux0_OV_threshold.Text >= 5 Then
             txtaux0_OV_threshold.Text = "4.9999"
         End If
-        If txtaux0_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux0_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If txtaux1_OV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux1_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux1_OV_threshold.Text >= 5 Then
             txtaux1_OV_threshold.Text = "4.9999"
         End If
-        If txtaux1_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux1_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If txtaux2_OV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux2_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux2_OV_threshold.Text >= 5 Then
             txtaux2_OV_threshold.Text = "4.9999"
         End If
-        If txtaux2_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux2_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If txtaux3_OV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux3_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux3_OV_threshold.Text >= 5 Then
             txtaux3_OV_threshold.Text = "4.9999"
         End If
-        If txtaux3_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux3_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If txtaux4_OV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux4_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux4_OV_threshold.Text >= 5 Then
             txtaux4_OV_threshold.Text = "4.9999"
         End If
-        If txtaux4_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux4_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If txtaux5_OV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux5_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux5_OV_threshold.Text >= 5 Then
             txtaux5_OV_threshold.Text = "4.9999"
         End If
-        If txtaux5_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux5_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        If txtaux6_OV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux6_OV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         ElseIf txtaux6_OV_threshold.Text >= 5 Then
             txtaux6_OV_threshold.Text = "4.9999"
         End If
-        If txtaux6_UV_threshold.Text = "" Then
+        If Not IsNumeric(txtaux6_UV_threshold.Text) Then
             MsgBox("Missing Values", MsgBoxStyle.Critical)
             Exit Sub
         End If
