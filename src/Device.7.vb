@@ -121,8 +121,9 @@ Partial Public Class Device
         Application.DoEvents()
         ' With no link the handler returns before the text is clamped or reformatted.
         If (Comm.CheckCommLink() = False) Then Exit Sub
-        ' An empty box becomes zero, so the CDbl calls below have a number to parse.
-        If (txtcellovthreshold.Text = "") Then
+        ' An empty or non-numeric box becomes zero, so the CDbl calls below have a number to
+        ' parse.
+        If (Not IsNumeric(txtcellovthreshold.Text)) Then
             txtcellovthreshold.Text = "0.0000"
         End If
         ' Anything at or above 5.0 becomes 4.9999, so the value passed to the converter stays
@@ -157,7 +158,7 @@ Partial Public Class Device
         Application.DoEvents()
         ' With no link the handler returns before the text is touched.
         If (Comm.CheckCommLink() = False) Then Exit Sub
-        If (txtcelluvthreshold.Text = "") Then
+        If (Not IsNumeric(txtcelluvthreshold.Text)) Then
             txtcelluvthreshold.Text = "0.0000"
         End If
         If (CDbl(txtcelluvthreshold.Text) >= 5.0) Then
@@ -184,6 +185,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtcomparatorovthreshold.Text)) Then
+            Me.txtcomparatorovthreshold.Text = "0.000"
+        End If
         ' The upper check runs first, so the lower check below sees the already clamped value.
         If (CDbl(Me.txtcomparatorovthreshold.Text) >= 5.175) Then
             Me.txtcomparatorovthreshold.Text = "5.175"
@@ -215,6 +219,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtcomparatoruvthreshold.Text)) Then
+            Me.txtcomparatoruvthreshold.Text = "0.000"
+        End If
         ' The upper check runs before the lower one, as in the OV handler.
         If (CDbl(Me.txtcomparatoruvthreshold.Text) >= 3.875) Then
             Me.txtcomparatoruvthreshold.Text = "3.875"
@@ -286,6 +293,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux0_OV_threshold.Text)) Then
+            Me.txtaux0_OV_threshold.Text = "0.0000"
+        End If
         ' Only an upper clamp is applied here. Values of 5.0 or more become 4.9999.
         If (CDbl(Me.txtaux0_OV_threshold.Text) >= 5.0) Then
             Me.txtaux0_OV_threshold.Text = "4.9999"
@@ -312,6 +322,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux0_UV_threshold.Text)) Then
+            Me.txtaux0_UV_threshold.Text = "0.0000"
+        End If
         ' Only negatives are clamped here. There is no upper clamp on the lower limits.
         If (CDbl(Me.txtaux0_UV_threshold.Text) < 0) Then
             Me.txtaux0_UV_threshold.Text = "0.0000"
@@ -337,6 +350,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
         
+        If (Not IsNumeric(Me.txtaux1_OV_threshold.Text)) Then
+            Me.txtaux1_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux1_OV_threshold.Text) >= 5.0) Then
             Me.txtaux1_OV_threshold.Text = "4.9999"
         End If
@@ -360,6 +376,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux1_UV_threshold.Text)) Then
+            Me.txtaux1_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux1_UV_threshold.Text) < 0) Then
             Me.txtaux1_UV_threshold.Text = "0.0000"
         End If
@@ -383,6 +402,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux2_OV_threshold.Text)) Then
+            Me.txtaux2_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux2_OV_threshold.Text) >= 5.0) Then
             Me.txtaux2_OV_threshold.Text = "4.9999"
         End If
@@ -406,6 +428,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux2_UV_threshold.Text)) Then
+            Me.txtaux2_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux2_UV_threshold.Text) < 0) Then
             Me.txtaux2_UV_threshold.Text = "0.0000"
         End If
@@ -429,6 +454,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux3_OV_threshold.Text)) Then
+            Me.txtaux3_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux3_OV_threshold.Text) >= 5.0) Then
             Me.txtaux3_OV_threshold.Text = "4.9999"
         End If
@@ -452,6 +480,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
         
+        If (Not IsNumeric(Me.txtaux3_UV_threshold.Text)) Then
+            Me.txtaux3_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux3_UV_threshold.Text) < 0) Then
             Me.txtaux3_UV_threshold.Text = "0.0000"
         End If
@@ -475,6 +506,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux4_OV_threshold.Text)) Then
+            Me.txtaux4_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux4_OV_threshold.Text) >= 5.0) Then
             Me.txtaux4_OV_threshold.Text = "4.9999"
         End If
@@ -499,6 +533,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux4_UV_threshold.Text)) Then
+            Me.txtaux4_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux4_UV_threshold.Text) < 0) Then
             Me.txtaux4_UV_threshold.Text = "0.0000"
         End If
@@ -522,6 +559,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux5_OV_threshold.Text)) Then
+            Me.txtaux5_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux5_OV_threshold.Text) >= 5.0) Then
             Me.txtaux5_OV_threshold.Text = "4.9999"
         End If
@@ -545,6 +585,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux5_UV_threshold.Text)) Then
+            Me.txtaux5_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux5_UV_threshold.Text) < 0) Then
             Me.txtaux5_UV_threshold.Text = "0.0000"
         End If
@@ -568,6 +611,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux6_OV_threshold.Text)) Then
+            Me.txtaux6_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux6_OV_threshold.Text) >= 5.0) Then
             Me.txtaux6_OV_threshold.Text = "4.9999"
         End If
@@ -591,6 +637,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux6_UV_threshold.Text)) Then
+            Me.txtaux6_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux6_UV_threshold.Text) < 0) Then
             Me.txtaux6_UV_threshold.Text = "0.0000"
         End If
@@ -614,6 +663,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux7_OV_threshold.Text)) Then
+            Me.txtaux7_OV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux7_OV_threshold.Text) >= 5.0) Then
             Me.txtaux7_OV_threshold.Text = "4.9999"
         End If
@@ -637,6 +689,9 @@ Partial Public Class Device
         Application.DoEvents()
         If (Comm.CheckCommLink() = False) Then Exit Sub
 
+        If (Not IsNumeric(Me.txtaux7_UV_threshold.Text)) Then
+            Me.txtaux7_UV_threshold.Text = "0.0000"
+        End If
         If (CDbl(Me.txtaux7_UV_threshold.Text) < 0) Then
             Me.txtaux7_UV_threshold.Text = "0.0000"
         End If
