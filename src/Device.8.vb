@@ -63,10 +63,10 @@ Partial Public Class Device
 
             ' This keeps the low six bits read back and clears bits 7 and 6, leaving mode bits 00
             ' for "on". A byte of &HFF becomes &H3F.
-            anyByteValue = CByte(strdata) And &H3F
-            ' CStr gives decimal digits, and PadLeft only adds a leading zero below 10, so 5
-            ' becomes "05" and 63 stays "63".
-            strdata = CStr(anyByteValue).PadLeft(2, "0"c)
+            anyByteValue = CByte("&H" & strdata) And &H3F
+            ' Hex gives hex digits, and PadLeft only adds a leading zero below &H10, so 5
+            ' becomes "05" and 63 becomes "3F".
+            strdata = Hex(anyByteValue).PadLeft(2, "0"c)
 
             WriteRegister(&HE, 1, strdata, -1, True)
         End If
@@ -80,8 +80,8 @@ Partial Public Class Device
 
             ' The low six bits are kept and bit 6 is set, giving mode bits 01 for "off". A byte of
             ' &HFF becomes &H7F.
-            anyByteValue = (CByte(strdata) And &H3F) Or &H40
-            strdata = CStr(anyByteValue).PadLeft(2, "0"c)
+            anyByteValue = (CByte("&H" & strdata) And &H3F) Or &H40
+            strdata = Hex(anyByteValue).PadLeft(2, "0"c)
 
             WriteRegister(&HE, 1, strdata, -1, True)
         End If
@@ -95,10 +95,10 @@ Partial Public Class Device
 
             ' The low six bits are kept and bit 7 is set, giving mode bits 10 for auto. A byte of
             ' &HFF becomes &HBF.
-            anyByteValue = (CByte(strdata) And &H3F) Or &H80
-            ' No PadLeft is needed because the value is always at least 128, so CStr already
-            ' yields three digits.
-            strdata = CStr(anyByteValue)
+            anyByteValue = (CByte("&H" & strdata) And &H3F) Or &H80
+            ' No PadLeft is needed because the value is always at least 128, so Hex already
+            ' yields two digits.
+            strdata = Hex(anyByteValue)
 
             WriteRegister(&HE, 1, strdata, -1, True)
         End If
