@@ -136,7 +136,8 @@ Partial Module Support
             ShowComparatorOVFaults(brdAdd)
             ShowComparatorUVFaults(brdAdd)
             ShowGPIFaultStatus(brdAdd)
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
