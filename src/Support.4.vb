@@ -245,37 +245,36 @@ Partial Module Support
             Device.ckCmdcell16.Checked = 0
         End If
 
-        ' Command aux numbering starts at Aux0, and that box reads bit 9 rather than bit 8. AuxN
-        ' is bit N + 9 up to Aux5, so Aux0 is 512 and Aux5 is 16384. Bits 0 to 8 of this word are
-        ' not read.
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000001000000000", 2)) = Convert.ToInt64("00000000000000000000001000000000", 2) Then
+        ' Command aux numbering starts at Aux0: AuxN is bit N + 8, so Aux0 is 256 and Aux7 is
+        ' 32768, as SaveCommandCellStatusWord packs them. Bits 0 to 7 of this word are not read.
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000000100000000", 2)) = Convert.ToInt64("00000000000000000000000100000000", 2) Then
             Device.ckcmd_chan_Aux0.Checked = 1
         Else
             Device.ckcmd_chan_Aux0.Checked = 0
         End If
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000010000000000", 2)) = Convert.ToInt64("00000000000000000000010000000000", 2) Then
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000001000000000", 2)) = Convert.ToInt64("00000000000000000000001000000000", 2) Then
             Device.ckcmd_chan_Aux1.Checked = 1
         Else
             Device.ckcmd_chan_Aux1.Checked = 0
         End If
 
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000100000000000", 2)) = Convert.ToInt64("00000000000000000000100000000000", 2) Then
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000010000000000", 2)) = Convert.ToInt64("00000000000000000000010000000000", 2) Then
             Device.ckcmd_chan_Aux2.Checked = 1
         Else
             Device.ckcmd_chan_Aux2.Checked = 0
         End If
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000001000000000000", 2)) = Convert.ToInt64("00000000000000000001000000000000", 2) Then
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000000100000000000", 2)) = Convert.ToInt64("00000000000000000000100000000000", 2) Then
             Device.ckcmd_chan_Aux3.Checked = 1
         Else
             Device.ckcmd_chan_Aux3.Checked = 0
         End If
 
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000010000000000000", 2)) = Convert.ToInt64("00000000000000000010000000000000", 2) Then
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000001000000000000", 2)) = Convert.ToInt64("00000000000000000001000000000000", 2) Then
             Device.ckcmd_chan_Aux4.Checked = 1
         Else
             Device.ckcmd_chan_Aux4.Checked = 0
         End If
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000100000000000000", 2)) = Convert.ToInt64("00000000000000000100000000000000", 2) Then
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000010000000000000", 2)) = Convert.ToInt64("00000000000000000010000000000000", 2) Then
             Device.ckcmd_chan_Aux5.Checked = 1
         Else
             Device.ckcmd_chan_Aux5.Checked = 0
@@ -286,7 +285,7 @@ Partial Module Support
         Else
             Device.ckcmd_chan_Aux6.Checked = 0
         End If
-        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000000100000000000000", 2)) = Convert.ToInt64("00000000000000000100000000000000", 2) Then
+        If (Comm.CommandStatusWord And Convert.ToInt64("00000000000000001000000000000000", 2)) = Convert.ToInt64("00000000000000001000000000000000", 2) Then
             Device.ckcmd_chan_Aux7.Checked = 1
         Else
             Device.ckcmd_chan_Aux7.Checked = 0
