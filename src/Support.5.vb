@@ -378,7 +378,7 @@ Partial Module Support
         Device.cboBalanceTimeout.Items.Insert(7, "20 Minutes")
         Device.cboBalanceTimeout.Items.Insert(8, "30 Minutes")
         Device.cboBalanceTimeout.Items.Insert(9, "1 Hour")
-        Device.cboBalanceTimeout.SelectedValue = 0
+        Device.cboBalanceTimeout.SelectedIndex = 0
 
         ' This default is the same value as entry 0 of cbosamplerate, "200 mS". If that list's
         ' first entry changes, change this value to match.
