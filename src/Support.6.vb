@@ -155,6 +155,7 @@ Partial Module Support
 
         QueryPerformanceCounter(SampleStart)                                 'SampleStart = Start at T1
         DelaySampleStart = SampleStart                                              'DelaySampleStart = Start at T1
+        LastPlotTime = SampleStart
 
         Do While stPollingON
             Do While stPollingON
