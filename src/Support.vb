@@ -129,16 +129,16 @@ Partial Module Support
     ''' <returns>Byte array containing the register length followed by the values of the registers</returns>
     ''' <remarks></remarks>
     Function GetRegVal(ByVal brdAdd As Integer, ByVal regAdd As Integer, ByVal regLen As Integer) As Byte()
-        ' The array has regLen + 2 slots, and the loop copies regLen + 1 registers into slots 1
-        ' onward. For regLen = 2, index 0 holds 1 and indices 1 to 3 hold registers regAdd to
-        ' regAdd + 2.
-        Dim regdata(regLen + 1) As Byte    'index 0 to contain length of Response, last data start from index 1
+        ' The array has regLen + 1 slots, and the loop copies regLen registers into slots 1
+        ' onward. For regLen = 2, index 0 holds 1 and indices 1 to 2 hold registers regAdd to
+        ' regAdd + 1.
+        Dim regdata(regLen) As Byte    'index 0 to contain length of Response, last data start from index 1
 
         Dim n As Integer
 
         regdata(0) = regLen - 1
 
-        For n = 0 To regLen
+        For n = 0 To regLen - 1
             regdata(n + 1) = Board_Regs(brdAdd, regAdd + n)
         Next n
         GetRegVal = regdata
@@ -456,7 +456,7 @@ Partial Module Support
 
 
             RegX = CInt("&H" & ReadRegister(61, 1, brdAdd))
-            Device.ComboBoxCellSampleDelay.SelectedIndex = CInt(RegX / 16)
+            Device.ComboBoxCellSampleDelay.SelectedIndex = (RegX And &HF0) >> 4
 
 
             ' Set over voltage control register movement
@@ -579,7 +579,7 @@ Partial Module Support
         ' revision leaves the combo unchanged.
         If DeviceCode.GerboDieRev(brdAdd) = 5 Then
             regValue = CInt("&H" & ReadRegister(60, 1, brdAdd))
-            Device.combo_ADC_Change_Delay.SelectedIndex = (regValue And &HF0)
+            Device.combo_ADC_Change_Delay.SelectedIndex = (regValue And &HF0) >> 4
         ElseIf DeviceCode.GerboDieRev(brdAdd) >= 6 Then
             regValue = CInt("&H" & ReadRegister(605, 1, brdAdd))
             Device.combo_ADC_Change_Delay.SelectedIndex = (regValue And &HF)
