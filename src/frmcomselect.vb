@@ -20,6 +20,10 @@ Public Class frmcomselect
             Exit Sub
         End If
 
+        If comboCommPorts.SelectedItem Is Nothing Then
+            MsgBox("Please select a COM port.")
+            Exit Sub
+        End If
         Device.SerialPort1.PortName = comboCommPorts.SelectedItem
         Me.Hide()
         COMM_PORT_ACCEPTED = True
