@@ -126,13 +126,13 @@ Public Class frmgrid
     ' byte size 2 with "3A7" pads to "03A7" and gives writebuff = {&H03, &HA7}.
     Select Case byteSize
       Case 1
-        If Convert.ToInt32(valWrite, 16) > &HFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
         writebuff(0) = Convert.ToByte(valWrite, 16)
       Case 2
-        If Convert.ToInt32(valWrite, 16) > &HFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -140,7 +140,7 @@ Public Class frmgrid
         writebuff(0) = Convert.ToByte(Mid(valWrite, 1, 2), 16)
         writebuff(1) = Convert.ToByte(Mid(valWrite, 3, 2), 16)
       Case 3
-        If Convert.ToInt32(valWrite, 16) > &HFFFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -332,7 +332,7 @@ Public Class frmgrid
         End If
       End With
 
-      For rowcount = 0 To grdfactory.RowCount - 2
+      For rowcount = 0 To grdfactory.RowCount - 1
         filetext = filetext & grdfactory(0, rowcount).Value & ","
         filetext = filetext & grdfactory(1, rowcount).Value & ","
         filetext = filetext & grdfactory(2, rowcount).Value & ","
@@ -365,6 +365,14 @@ Public Class frmgrid
           Exit Sub
         End If
       End With
+      For Each fileline As String In System.IO.File.ReadAllLines(filename)
+        Dim fields() As String = Split(fileline, ",")
+        For rowindex As Integer = 0 To grdfactory.RowCount - 1
+          If Trim(CStr(grdfactory(0, rowindex).Value)) = Trim(fields(0)) Then
+            grdfactory(5, rowindex).Value = Trim(fields(fields.Length - 1))
+          End If
+        Next rowindex
+      Next fileline
       WriteAllFactoryGridtoRAM(False)  'don't set to default
     Catch e1
       MessageBox.Show(e1.Message)
@@ -403,16 +411,21 @@ Public Class frmgrid
       MsgBox("No Write Value specified")
       Exit Sub
     End If
+    If Not HexValidate(valWrite) Then
+      MessageBox.Show("A non-hexadecimal character was entered in value.  Only hexadecimal characters are allowed.  Please correct and retry.", "Non hexadecimal charater entered", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Exit Sub
+    End If
 
+    Try
     Select Case byteSize
       Case 1
-        If Convert.ToInt32(valWrite, 16) > &HFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
         writebuff(0) = Convert.ToByte(valWrite, 16)
       Case 2
-        If Convert.ToInt32(valWrite, 16) > &HFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -420,7 +433,7 @@ Public Class frmgrid
         writebuff(0) = Convert.ToByte(Mid(valWrite, 1, 2), 16)
         writebuff(1) = Convert.ToByte(Mid(valWrite, 3, 2), 16)
       Case 3
-        If Convert.ToInt32(valWrite, 16) > &HFFFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -439,6 +452,10 @@ Public Class frmgrid
         writebuff(2) = Convert.ToByte(Mid(valWrite, 5, 2), 16)
         writebuff(3) = Convert.ToByte(Mid(valWrite, 7, 2), 16)
     End Select
+    Catch ex As OverflowException
+      MsgBox("Specifed Value is out of range")
+      Exit Sub
+    End Try
 
     SendTXCommand(Device.ComboNumBrdAdd.SelectedItem, address, writebuff, byteSize, 100)
     If Comm_Status <> 0 Then
@@ -493,7 +510,7 @@ Public Class frmgrid
           valWrite = grdfactory(5, rowCount).Value
         End If
 
-        If valWrite = "" Then
+        If valWrite = "" Or Not HexValidate(valWrite) Then
           errorFlag = 1
           Exit For
         End If
@@ -502,14 +519,14 @@ Public Class frmgrid
         ' value leaves the Sub the same way.
         Select Case byteSize
           Case 1
-            If Convert.ToInt32(valWrite, 16) > &HFF Then
+            If Convert.ToInt64(valWrite, 16) > &HFF Then
               MsgBox("Specifed Value is out of range A " & valWrite)
               errorFlag = 2
               GoTo exitfor
             End If
             writebuff(0) = Convert.ToByte(valWrite, 16)
           Case 2
-            If Convert.ToInt32(valWrite, 16) > &HFFFF Then
+            If Convert.ToInt64(valWrite, 16) > &HFFFF Then
               MsgBox("Specifed Value is out of range B " & valWrite)
               errorFlag = 2
               GoTo exitfor
@@ -518,7 +535,7 @@ Public Class frmgrid
             writebuff(0) = Convert.ToByte(Mid(valWrite, 1, 2), 16)
             writebuff(1) = Convert.ToByte(Mid(valWrite, 3, 2), 16)
           Case 3
-            If Convert.ToInt32(valWrite, 16) > &HFFFFFF Then
+            If Convert.ToInt64(valWrite, 16) > &HFFFFFF Then
               MsgBox("Specifed Value is out of range C " & valWrite)
               errorFlag = 2
               GoTo exitfor
@@ -579,6 +596,9 @@ Public Class frmgrid
     Next rowCount
 
 exitfor:
+    If errorFlag = 1 Then
+      MsgBox("!! No data to write at row index " & rowCount)
+    End If
 
   End Sub
 
@@ -632,13 +652,13 @@ exitfor:
 
     Select Case byteSize
       Case 1
-        If Convert.ToInt32(valWrite, 16) > &HFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
         writebuff(0) = Convert.ToByte(valWrite, 16)
       Case 2
-        If Convert.ToInt32(valWrite, 16) > &HFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -646,7 +666,7 @@ exitfor:
         writebuff(0) = Convert.ToByte(Mid(valWrite, 1, 2), 16)
         writebuff(1) = Convert.ToByte(Mid(valWrite, 3, 2), 16)
       Case 3
-        If Convert.ToInt32(valWrite, 16) > &HFFFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -717,15 +737,19 @@ exitfor:
       MsgBox("No Write Value specified")
       Exit Sub
     End If
+    If Not HexValidate(valWrite) Then
+      MessageBox.Show("A non-hexadecimal character was entered in value.  Only hexadecimal characters are allowed.  Please correct and retry.", "Non hexadecimal charater entered", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      Exit Sub
+    End If
     Select Case byteSize
       Case 1
-        If Convert.ToInt32(valWrite, 16) > &HFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
         writebuff(0) = Convert.ToByte(valWrite, 16)
       Case 2
-        If Convert.ToInt32(valWrite, 16) > &HFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
@@ -733,7 +757,7 @@ exitfor:
         writebuff(0) = Convert.ToByte(Mid(valWrite, 1, 2), 16)
         writebuff(1) = Convert.ToByte(Mid(valWrite, 3, 2), 16)
       Case 3
-        If Convert.ToInt32(valWrite, 16) > &HFFFFFF Then
+        If Convert.ToInt64(valWrite, 16) > &HFFFFFF Then
           MsgBox("Specifed Value is out of range")
           Exit Sub
         End If
