@@ -1936,8 +1936,8 @@ Module DeviceCode
             SendTXCommand(index, &H10, tmp1, 2, 100)
             Device.ComboNumBrdAdd.BackColor = Color.White
 
-        ElseIf index = 1 Then
-            If procerror Then
+        ElseIf index <= 1 Then
+            If index = 1 AndAlso procerror Then
                 tmp1(0) = &H10 : tmp1(1) = &H80
                 SendTXCommand(0, &H10, tmp1, 2, 100)
                 Device.ComboNumBrdAdd.BackColor = Color.White
