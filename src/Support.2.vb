@@ -450,7 +450,7 @@ Partial Module Support
         'check and display sample rate for the devices in the stack
         msg = ReadRegister(&H3E, 1, -1)
         longval = Long.Parse(msg, Globalization.NumberStyles.HexNumber)
-        Device.cbosampleperiod.SelectedIndex = CInt(longval / 16)
+        Device.cbosampleperiod.SelectedIndex = (longval And &HF0) >> 4
         ' The temperature sample period comes from the low nibble of register &H3E.
         Device.cbosampleperiodtemp.SelectedIndex = CInt(longval And &HF)
 
