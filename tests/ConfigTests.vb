@@ -62,6 +62,8 @@ Public Class ConfigTests
                      Assert.Equal(shown, boxes.Select(Function(b) b.Text).ToArray())
                      Reselect()
                      Assert.Equal(shown, boxes.Select(Function(b) b.Text).ToArray())
+                     LeaveBox(.txtaux3_UV_threshold, "1,5 V")
+                     Assert.Equal("0.0000", .txtaux3_UV_threshold.Text)
                      For i = 0 To boxes.Length - 1 : LeaveBox(boxes(i), before(i)) : Next
                      Assert.Equal("EB84", ReadRegister(&H90, 2, 0))
                      Assert.Equal("0000", ReadRegister(&H9E, 2, 0))

@@ -52,9 +52,15 @@ Public Class RegisterTests
                  Assert.Equal(CInt("&H" & burns) + 1, CInt("&H" & ReadRegister(&HFA, 1, 1)))
                  Assert.Contains("This device has " & (5 - CInt("&H" & burns)) & " EEPROM write cycles left", Messages(Messages.Count - 1))
                  WriteRegister(&HFA, 1, burns, 1)
+                 ' Eight digits with the top bit set are out of range for a 2-byte register.
+                 Dim row30 = Enumerable.Range(0, g.grdcustomer.RowCount - 1).First(Function(i) CInt(g.grdcustomer(0, i).Value) = 30)
+                 Dim test = ReadRegister(30, 2, 1)
+                 Enter(g, row30, "FFFF0001") : g.cmdwritecustomerval.PerformClick()
+                 Assert.Equal(test, ReadRegister(30, 2, 1))
+                 Assert.EndsWith(": Specifed Value is out of range", Messages.Last())
                  HideAndSelectBoard0(g)
              End Sub)
-        Assert.Equal(seen + 2, Messages.Count)
+        Assert.Equal(seen + 3, Messages.Count)
     End Sub
 
     <Fact>
