@@ -460,7 +460,7 @@ Partial Public Class Device
     ''' <summary>
     ''' Despite its name, this handler is wired to btnScript3.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScript3.Click
+    Private Sub btnScript3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScript3.Click
         Call ScriptButtonClicked(sender)
     End Sub
 

@@ -468,7 +468,7 @@ Partial Public Class Device
         UpdateEEPROM()
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles cmdupdateeeprom2.Click
+    Private Sub cmdupdateeeprom2_Click(sender As Object, e As EventArgs) Handles cmdupdateeeprom2.Click
         CANCEL = False
 
         If Not (CheckCommLink()) Then Exit Sub
@@ -476,7 +476,7 @@ Partial Public Class Device
         UpdateEEPROM()
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles cmdupdateeeprom4.Click
+    Private Sub cmdupdateeeprom4_Click(sender As Object, e As EventArgs) Handles cmdupdateeeprom4.Click
         CANCEL = False
 
         If Not (CheckCommLink()) Then Exit Sub

@@ -47,7 +47,7 @@ Partial Public Class Device
         If ckcell16.Visible = True Then Plot.CheckState(16) = False
     End Sub
 
-    Private Sub cmdbalON_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartBalance.Click
+    Private Sub btnStartBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartBalance.Click
         'Called when the Start Balance button is clicked
         brdAdd = ComboNumBrdAdd.SelectedItem
 
@@ -73,7 +73,7 @@ Partial Public Class Device
         Application.DoEvents()
     End Sub
 
-    Private Sub cmdBalOff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStopBalance.Click
+    Private Sub btnStopBalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStopBalance.Click
         'Called when the Stop Balance button is clicked
         brdAdd = ComboNumBrdAdd.SelectedItem
 

@@ -186,7 +186,7 @@ Partial Public Class Device
     '****************************************************************************************
     'Purpose: handler to balance cells
     '****************************************************************************************
-    Private Sub ButBalanceAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBalanceAll.Click
+    Private Sub btnBalanceAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBalanceAll.Click
 
         ' Hidden balance boxes are forced unchecked, so balance-all only marks cells that are
         ' shown. Only the checkboxes change here; no balance routine is called directly.
@@ -212,7 +212,7 @@ Partial Public Class Device
     '****************************************************************************************
     'Purpose: handler to un-balance cells
     '****************************************************************************************
-    Private Sub ButBalanceNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBalanceNone.Click
+    Private Sub btnBalanceNone_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBalanceNone.Click
 
         ' All sixteen boxes are cleared whether or not they are visible, and cellBalUnchecked is
         ' then called for the selected board.

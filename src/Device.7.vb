@@ -282,7 +282,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux0_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux0_OV_threshold.Leave
+    Private Sub txtaux0_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux0_OV_threshold.Leave
 
         ' Aux 0 upper limit: clamped below 5.0, rounded to four decimals, two bytes at 0x94, then
         ' read back.
@@ -311,7 +311,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux0_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux0_UV_threshold.Leave
+    Private Sub txtaux0_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux0_UV_threshold.Leave
 
         ' Aux 0 lower limit: negative input becomes zero, rounded to four decimals, two bytes at
         ' 0x92, then read back.
@@ -340,7 +340,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux1_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux1_OV_threshold.Leave
+    Private Sub txtaux1_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux1_OV_threshold.Leave
 
         ' Aux 1 upper limit, two bytes at 0x98, same steps as aux 0.
         Dim val_10bit As Long
@@ -366,7 +366,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux1_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux1_UV_threshold.Leave
+    Private Sub txtaux1_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux1_UV_threshold.Leave
 
         ' Aux 1 lower limit, two bytes at 0x96, same steps as aux 0.
         Dim val_10bit As Long
@@ -392,7 +392,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux2_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux2_OV_threshold.Leave
+    Private Sub txtaux2_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux2_OV_threshold.Leave
 
         ' Aux 2 upper limit, two bytes at 0x9C, same steps as aux 0.
         Dim val_10bit As Long
@@ -418,7 +418,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux2_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux2_UV_threshold.Leave
+    Private Sub txtaux2_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux2_UV_threshold.Leave
 
         ' Aux 2 lower limit, two bytes at 0x9A, same steps as aux 0.
         Dim val_10bit As Long
@@ -444,7 +444,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux3_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux3_OV_threshold.Leave
+    Private Sub txtaux3_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux3_OV_threshold.Leave
 
         ' Aux 3 upper limit, two bytes at 0xA0, same steps as aux 0.
         Dim val_10bit As Long
@@ -470,7 +470,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux3_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux3_UV_threshold.Leave
+    Private Sub txtaux3_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux3_UV_threshold.Leave
 
         ' Aux 3 lower limit, two bytes at 0x9E, same steps as aux 0.
         Dim val_10bit As Long
@@ -496,7 +496,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux4_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux4_OV_threshold.Leave
+    Private Sub txtaux4_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux4_OV_threshold.Leave
 
         ' Aux 4 upper limit, two bytes at 0xA4, same steps as aux 0.
         Dim val_10bit As Long
@@ -523,7 +523,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux4_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux4_UV_threshold.Leave
+    Private Sub txtaux4_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux4_UV_threshold.Leave
 
         ' Aux 4 lower limit, two bytes at 0xA2, same steps as aux 0.
         Dim val_10bit As Long
@@ -549,7 +549,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux5_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux5_OV_threshold.Leave
+    Private Sub txtaux5_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux5_OV_threshold.Leave
 
         ' Aux 5 upper limit, two bytes at 0xA8, same steps as aux 0.
         Dim val_10bit As Long
@@ -575,7 +575,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux5_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux5_UV_threshold.Leave
+    Private Sub txtaux5_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux5_UV_threshold.Leave
 
         ' Aux 5 lower limit, two bytes at 0xA6, same steps as aux 0.
         Dim val_10bit As Long
@@ -601,7 +601,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux6_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux6_OV_threshold.Leave
+    Private Sub txtaux6_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux6_OV_threshold.Leave
 
         ' Aux 6 upper limit, two bytes at 0xAC, same steps as aux 0.
         Dim val_10bit As Long
@@ -627,7 +627,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux6_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux6_UV_threshold.Leave
+    Private Sub txtaux6_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux6_UV_threshold.Leave
 
         ' Aux 6 lower limit, two bytes at 0xAA, same steps as aux 0.
         Dim val_10bit As Long
@@ -653,7 +653,7 @@ Partial Public Class Device
     End Sub
 
     '##################################################################################################################################################################
-    Private Sub txtaux7_OV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux7_OV_threshold.Leave
+    Private Sub txtaux7_OV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux7_OV_threshold.Leave
 
         ' Aux 7 upper limit, two bytes at 0xB0, same steps as aux 0.
         Dim val_10bit As Long
@@ -679,7 +679,7 @@ Partial Public Class Device
     End Sub
 
     '############################################################################################################################
-    Private Sub txtaux7_UV_threshold_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux7_UV_threshold.Leave
+    Private Sub txtaux7_UV_threshold_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtaux7_UV_threshold.Leave
 
         ' Aux 7 lower limit, two bytes at 0xAE, same steps as aux 0.
         Dim val_10bit As Long

@@ -376,7 +376,7 @@ Partial Public Class Device
     ''' Start is enabled only when stBalChnlSelected is set for the current board. This click never
     ''' disables it and runs without the init or link checks.
     ''' </summary>
-    Private Sub indcellbalancing_Click(ByVal sender As Object, ByVal e As EventArgs) Handles indBalanceActive.Click
+    Private Sub indBalanceActive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles indBalanceActive.Click
         brdAdd = ComboNumBrdAdd.SelectedItem
         indBalanceActive.BackColor = Color.Black
         If (stBalChnlSelected(brdAdd) = True) Then btnStartBalance.Enabled = True
@@ -386,7 +386,7 @@ Partial Public Class Device
 
 #Region "AUX TAB"
 
-    Private Sub Label99_Click(sender As Object, e As EventArgs) Handles lblInitialAuxDelay.Click
+    Private Sub lblInitialAuxDelay_Click(sender As Object, e As EventArgs) Handles lblInitialAuxDelay.Click
 
     End Sub
     ''' <summary>
