@@ -125,7 +125,7 @@ Partial Public Class Device
                     ComboNumBrdAdd.BackColor = Color.White
 
                 Else
-                    ' A failure at address 1 means only address 0 answered.
+                    ' A failure at address 1 means only address 0 answered; at address 0, none did.
                     If commregcount <= 1 Then
                         If commregcount = 1 AndAlso clearCommReg Then
                             tempbyte(0) = &H10
@@ -164,8 +164,8 @@ Partial Public Class Device
 
                 indTimeout.BackColor = Color.Black
 
-                ' numBrdsInNetwork takes the same number as commregcount. updateNumBrdsGUI is
-                ' skipped only when that number is 0.
+                ' numBrdsInNetwork takes the same number as commregcount, which is at least 1 here:
+                ' with no board answering, the Sub has already left above.
                 If commregcount = 0 Then
                     numBrdsInNetwork = 0
                 Else

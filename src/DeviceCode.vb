@@ -1955,7 +1955,7 @@ Module DeviceCode
             Device.ComboNumBrdAdd.BackColor = Color.White
         End If
 
-        ' When no board answers, numBrdsInNetwork becomes 0 and the board list is not rebuilt.
+        ' When no board answers, the Sub has already left above with the error message.
         ' Otherwise the list is rebuilt to match the count.
         If index = 0 Then
             numBrdsInNetwork = 0
