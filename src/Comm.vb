@@ -2568,18 +2568,19 @@ Module Comm
                 responseData(0) = Device.SerialPort1.ReadByte
             Catch ex As Exception
                 MessageBox.Show("Failed to read first byte of buffer reading broadcast with response. Exception was " & ex.ToString)
+                stResponseWait = False
                 Return &H3EB
             End Try
 
             byteCount = responseData(0)
             Dim tempByteBufferCounter As Integer = 0
-            While (bytesAvail = Device.SerialPort1.BytesToRead) >= byteCount + 3
+            While Device.SerialPort1.BytesToRead < byteCount + 3
                 tempByteBufferCounter = tempByteBufferCounter + 1
                 Device.Sleep(2)
                 If tempByteBufferCounter > 400 Then
                     Device.indtx.BackColor = Color.Black
                     Device.indrx.BackColor = Color.Black
-                    stResponseWait = True 'set semaphore to avoid overlapping tx/rx
+                    stResponseWait = False
                     stTimedout = True
                     Return &H3EB
                 End If
