@@ -1490,8 +1490,9 @@ Module Comm
 
         Application.DoEvents()
         ' A read already waiting for its reply blocks this one. The empty buffer comes back before
-        ' anything is written to the port.
+        ' anything is written to the port, with Comm_Status set to cancel so callers don't use it.
         If (stResponseWait) Then
+            Comm_Status = COMM_STAT_CANCEL
             Return RXPacket
         End If
 
@@ -1516,6 +1517,11 @@ Module Comm
                 Exit Do
             End If
         Loop
+        If CANCEL Then
+            Comm_Status = COMM_STAT_CANCEL
+            stResponseWait = False
+            Return RXPacket
+        End If
         If TimedOut = True Then
             Device.indTimeout.BackColor = Color.Red
             Comm_Status = COMM_STAT_TIMEOUT
