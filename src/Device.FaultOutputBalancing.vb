@@ -59,7 +59,7 @@ Partial Public Class Device
         Dim strdata As String
         Dim anyByteValue As Byte = 0
         If (stGUIinitDone = True) Then
-            strdata = ReadRegister(&HC, 1, ComboNumBrdAdd.SelectedItem)
+            strdata = ReadRegister(&HE, 1, ComboNumBrdAdd.SelectedItem)
 
             ' This keeps the low six bits read back and clears bits 7 and 6, leaving mode bits 00
             ' for "on". A byte of &HFF becomes &H3F.
@@ -76,7 +76,7 @@ Partial Public Class Device
         Dim strdata As String
         Dim anyByteValue As Byte = 0
         If (stGUIinitDone = True) Then
-            strdata = ReadRegister(&HC, 1, ComboNumBrdAdd.SelectedItem)
+            strdata = ReadRegister(&HE, 1, ComboNumBrdAdd.SelectedItem)
 
             ' The low six bits are kept and bit 6 is set, giving mode bits 01 for "off". A byte of
             ' &HFF becomes &H7F.
@@ -91,7 +91,7 @@ Partial Public Class Device
         Dim strdata As String
         Dim anyByteValue As Byte = 0
         If (stGUIinitDone = True) Then
-            strdata = ReadRegister(&HC, 1, ComboNumBrdAdd.SelectedItem)
+            strdata = ReadRegister(&HE, 1, ComboNumBrdAdd.SelectedItem)
 
             ' The low six bits are kept and bit 7 is set, giving mode bits 10 for auto. A byte of
             ' &HFF becomes &HBF.
