@@ -1925,15 +1925,15 @@ Module DeviceCode
         Next
         ''=======================================================
         ''0-indexed addressing: this impacts the code how the batchjobs are kept by address
-        'If index is 15 then this means all the boards has taken an address
+        'If index is 15 then boards 0 to 14 have taken an address and address 15 did not answer
         'Earlier logic: If all boards in the network are 16, then we hold off on broadcasting
         'the final address; os device stop counter will overflow. But there is no use of that baord
         'it is like extra baord in the network that is wasted (un-utilized to complete stack)
-        'New logic: 15th board is wasted, we broadcast a new address to that board (to use that board)
+        'New logic: the closing configuration goes to the top board that answered, address 14, as in the usual case below
 
         If index = 15 Then
             tmp1(0) = &H10 : tmp1(1) = &H20
-            SendTXCommand(index, &H10, tmp1, 2, 100)
+            SendTXCommand(index - 1, &H10, tmp1, 2, 100)
             Device.ComboNumBrdAdd.BackColor = Color.White
 
         ElseIf index <= 1 Then
