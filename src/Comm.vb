@@ -2098,6 +2098,7 @@ Module Comm
                         ' shown as "00" without a read.
                         If i <> CUSTOMER_REGISTER_COMMAND Then
                             Dim tempArr() As Byte = SendRXCommand(brdAdd, registeraddress, bytestoread)  'Send request
+                            If Comm_Status <> COMM_STAT_OK Then Exit For
                             gridForm(brdAdd).grdcustomer(CUST_COL_RESULT, i).Value = FormatResponse(tempArr) 'Format and display response
                             If registeraddress = CUSTOMER_REGISTER_DEVICE_CONTROL Then
                                 Device_Control_Image = tempArr(1)
