@@ -784,7 +784,7 @@ Module Comm
                 Device.indsysfault_vpclamp.BackColor = System.Drawing.Color.Black
             End If
             Device.indsysfault_Bal.BackColor = System.Drawing.Color.Black
-            Device.indsysfault_Temp.BackColor = System.Drawing.Color.Black
+            If (tempInt And FAULT_INT_TEMP) <> FAULT_INT_TEMP Then Device.indsysfault_Temp.BackColor = System.Drawing.Color.Black
             Device.indsysfault_brken_wire.BackColor = System.Drawing.Color.Black
             Device.indsysfault_Conv.BackColor = System.Drawing.Color.Black
             Device.indsysfault_comm_rx_brk.BackColor = System.Drawing.Color.Black
@@ -862,7 +862,7 @@ Module Comm
             End If
             If (tempInt And COMM_FAULT_CRC_FLT_L_BIT) = COMM_FAULT_CRC_FLT_L_BIT Then
                 Device.indsysfault_Comm_CRC.BackColor = System.Drawing.Color.Red
-            Else
+            ElseIf (tempInt And COMM_FAULT_CRC_FLT_H_BIT) <> COMM_FAULT_CRC_FLT_H_BIT Then
                 Device.indsysfault_Comm_CRC.BackColor = System.Drawing.Color.Black
             End If
 
