@@ -116,6 +116,11 @@ Public Class ConfigTests
                      Assert.Equal(1, .cmboBaudselect.SelectedIndex)
                      Assert.Equal(250000, .SerialPort1.BaudRate)
                      Assert.Equal("10", ReadRegister(16, 1, 1))
+                     ' Charge pump mode sets bits 7:6 of register 14 and keeps its fault enable bit.
+                     .rb_chargePump_off.Checked = True
+                     Assert.Equal("50", ReadRegister(14, 1, 0))
+                     .rb_chargePump_on.Checked = True
+                     Assert.Equal("10", ReadRegister(14, 1, 0))
                  End With
                  Answer = DialogResult.Yes
                  MainForm.autoAddress.PerformClick()

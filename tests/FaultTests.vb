@@ -64,10 +64,12 @@ Public Class FaultTests
         Assert.Equal("0000", OnUi(Function() ReadRegister(&H52, 2, 0)))
     End Sub
 
-    ' Each summary bit lights its own lamp only, and each chip-fault bit its own lamp (Hulk &H2000).
+    ' Each summary bit lights its own lamp only, and each chip-fault bit its own lamp (Hulk &H2000);
+    ' internal temperature (system fault &H10) and the high-side comm CRC bit (&H80) light theirs.
     <Theory>
     <InlineData("52:2A40", "auxuv cmpuv comm GPI")>
     <InlineData("52:1580 --fault 0=61:2000", "auxov cmpov sys chip hulk")>
+    <InlineData("60:10 --fault 0=5E:0080", "Temp CRC")>
     Public Sub EachFaultBitLightsItsOwnLamp(ByVal fault As String, ByVal lamps As String)
         StartProgram("--boards 2 --no-drift --fault 0=" & fault)
         OnUi(Sub()
@@ -75,7 +77,8 @@ Public Class FaultTests
                  refreshAllFaults(0)
                  Dim all = {MainForm.indFault_uv, MainForm.indFault_ov, MainForm.indFault_auxuv, MainForm.indFault_auxov, MainForm.indFault_cmpuv,
                             MainForm.indFault_cmpov, MainForm.indFault_comm, MainForm.indFault_sys, MainForm.indFault_chip, MainForm.indFault_GPI,
-                            MainForm.indchipFault_hulk, MainForm.indchipFault_HREF, MainForm.indchipFault_factCksum}
+                            MainForm.indchipFault_hulk, MainForm.indchipFault_HREF, MainForm.indchipFault_factCksum,
+                            MainForm.indsysfault_Temp, MainForm.indsysfault_Comm_CRC}
                  Dim lit = all.Where(Function(l) Red(l)).Select(Function(l) l.Name.Substring(l.Name.LastIndexOf("_") + 1))
                  Assert.Equal(lamps, String.Join(" ", lit))
              End Sub)

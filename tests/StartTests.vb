@@ -18,6 +18,16 @@ Public Class StartTests
         Assert.Contains(Messages, Function(m) m.Contains("Total Board(s) in network = 2"))
     End Sub
 
+    ' With 15 boards the closing comm configuration (1020) goes to the top board, address 14.
+    <Fact>
+    Public Sub FifteenBoardsCloseTheChainAtTheTopBoard()
+        StartProgram("--boards 15 --no-drift")
+        OnUi(Sub()
+                 Assert.Equal(15, numBrdsInNetwork)
+                 Assert.Equal("1020", ReadRegister(16, 2, 14))
+             End Sub)
+    End Sub
+
     ' OnExit ends the process, so the exit runs in tests/ExitRunner, twice: Exit, then a new start.
     <Fact>
     Public Sub ExitSavesTheSettingsThatTheNextStartShows()
